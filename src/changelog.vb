@@ -1,0 +1,3 @@
+Public Class changelog
+
+End Class
