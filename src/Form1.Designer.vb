@@ -95,6 +95,7 @@ Partial Class Form1
         '
         Me.lstOutput.BackColor = System.Drawing.Color.White
         Me.lstOutput.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.lstOutput.ForeColor = System.Drawing.Color.Black
         Me.lstOutput.Font = New System.Drawing.Font("Courier New", 8.25!)
         Me.lstOutput.ItemHeight = 14
         Me.lstOutput.Items.AddRange(New Object() {"                     Enter gamertag below and click Download Stats"})
@@ -561,7 +562,7 @@ Partial Class Form1
         Me.Label8.ImeMode = System.Windows.Forms.ImeMode.NoControl
         Me.Label8.Location = New System.Drawing.Point(119, 62)
         Me.Label8.Name = "Label8"
-        Me.Label8.Size = New System.Drawing.Size(539, 12)
+        Me.Label8.Size = New System.Drawing.Size(539, 16)
         Me.Label8.TabIndex = 47
         Me.Label8.Text = "Last Active: "
         '
