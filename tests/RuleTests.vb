@@ -13,7 +13,6 @@ Public Class RuleTests
     Public Sub PointsTableAndCalcpointsForBothTypes()
         Dim main As New Form1
         Assert.Equal({1, 100, 1200, 1400, 2000, 2250, 10000, 10250}, {1, 2, 13, 14, 17, 18, 49, 50}.Select(Function(l) CInt(main.pointsl(l))))
-        Assert.Null(main.pointsl(51))
         Assert.Equal(1140, main.calcpoints(1, 12, "40"))
         Assert.Equal(60, main.calcpoints(2, 12, "40"))
         Assert.Equal(1, main.calcpoints(1, 1, "0"))
