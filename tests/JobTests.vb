@@ -54,6 +54,10 @@ Public Class JobTests
         Assert.Equal(Drawing.Imaging.ImageFormat.Png.Guid, main.PictureBox1.Image.RawFormat.Guid)
         Assert.Equal({20, 40, 5}, {main.Panel1.Width, main.Panel3.Width, main.Panel8.Width})
         Assert.True(main.Panel1.Visible AndAlso main.Panel3.Visible AndAlso main.Panel8.Visible)
+        ' Each bar is drawn in front of its background: a lower child index is nearer the front.
+        Assert.Equal({True, True, True}, {main.Controls.GetChildIndex(main.Panel1) < main.Controls.GetChildIndex(main.Panel2),
+                                          main.Controls.GetChildIndex(main.Panel3) < main.Controls.GetChildIndex(main.Panel4),
+                                          main.Controls.GetChildIndex(main.Panel8) < main.Controls.GetChildIndex(main.Panel7)})
         Assert.False(main.Panel5.Visible)
         Assert.Equal(20, main.hl)
     End Sub
