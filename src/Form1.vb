@@ -148,7 +148,7 @@ Public Class Form1
             Dim loResponse As System.Net.WebResponse = loRequest.GetResponse()
 
             'Get Stream Object from Response
-            Dim loSR As New System.IO.StreamReader(loResponse.GetResponseStream, System.Text.Encoding.UTF7)
+            Dim loSR As New System.IO.StreamReader(loResponse.GetResponseStream, System.Text.Encoding.UTF8)
 
             'Put Response in Object
             sHTML = loSR.ReadToEnd
@@ -160,9 +160,10 @@ Public Class Form1
             'Return sHTML
             Return sHTML
         Catch ex As Exception
-            'Error handling
-            MsgBox("Not connected to internet!")
-            End
+            'Error handling: say what failed; the caller stops
+            Me.Text = "Halo 2 Stats Public Release - Version " & curversion
+            MsgBox(ex.Message, MsgBoxStyle.Exclamation, "Download failed")
+            Return Nothing
         End Try
     End Function
 #End Region
@@ -270,15 +271,18 @@ Public Class Form1
 #Region " Updates "
     Public Function checkforupdate(Optional ByVal check = 0)
         Dim web1 As String
-        Dim testy As String = GetHTMLPage("http://h2stats.example/test/h2sparseupdates.php", chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text)
+        Dim testy As String = GetHTMLPage("http://h2stats.example/test/h2sparseupdates.php", chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
+        If testy Is Nothing Then Exit Function
         testy = testy.Trim()
         testy = testy.Replace(vbCrLf, "")
         testy = testy.Replace(vbCr, "")
         testy = testy.Replace(vbLf, "")
         testy = testy.Replace("&amp;", "&")
         Dim Test1() As String = testy.Split("|")
+        ReDim Preserve Test1(2) 'version|date|url; a reply without them has none
         Dim Test2 As String = Test1(0), Test3 As String = Test1(1), Test4 As String = Test1(2)
-        If Test2 > curversion Then
+        Dim newer As System.Version = Nothing
+        If System.Version.TryParse(Test2, newer) AndAlso newer > New System.Version(curversion) Then
             MsgBox("New Update!" & vbCrLf & "A new update is available as of " & Test3 & vbCrLf & "Click ok to continue!", , "Update Availible")
             Dim IE As SHDocVw.InternetExplorer
             IE = CreateObject("InternetExplorer.Application", "")          'create the application object
@@ -286,7 +290,7 @@ Public Class Form1
             IE.Navigate2(Test4)                                            'pass the URL to Internet Explorer
             End
         Else
-            If check = 1 Then
+            If check = 1 AndAlso newer IsNot Nothing Then
                 MsgBox("No updates curently available!", MsgBoxStyle.Information, "Update Check")
             End If
         End If
@@ -394,7 +398,7 @@ Public Class Form1
                 pointsl = l48
             Case 49
                 pointsl = l49
-            Case 50
+            Case 50, 51 'level 50 is the top: no points beyond it
                 pointsl = l50
         End Select
     End Function
@@ -459,12 +463,14 @@ Public Class Form1
         Me.Text = "Halo 2 Stats Public Release - Version " & curversion & " - Downloading..."
         Dim online As String
         If RadioButton1.Checked = True Then
-            online = GetHTMLPage("http://h2stats.example/test/h2sparser.php?player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text)
+            online = GetHTMLPage("http://h2stats.example/test/h2sparser.php?player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
         Else
-            online = GetHTMLPage("http://h2stats.example/test/h2sparser.php?clan=true&player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text)
+            online = GetHTMLPage("http://h2stats.example/test/h2sparser.php?clan=true&player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
         End If
+        If online Is Nothing Then Exit Sub
 
-        Dim onlined As String = GetHTMLPage("http://h2stats.example/test/h2sparser.php?dlp=1&player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text)
+        Dim onlined As String = GetHTMLPage("http://h2stats.example/test/h2sparser.php?dlp=1&player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
+        If onlined Is Nothing Then Exit Sub
         pProgress.BringToFront()
         pProgress.Value = 75
 
@@ -567,6 +573,7 @@ Public Class Form1
 
             Dim clanedoned As String = onlined
             Dim clan() As String = clanedoned.Split(Chr(94))
+            If clan.Length < 2 Then clan = {clanedoned, ""}
             Dim clann As String = clan(1)
             Dim clanner() As String = clann.Split(">")
             Dim cname As String
@@ -718,6 +725,7 @@ Public Class Form1
 
                 objKey = Registry.CurrentUser.OpenSubKey(key, False)
                 strProxy = objKey.GetValue("ProxyServer")
+                objKey.Close()
 
                 If Not strProxy = "" Then
                     keys = Split(strProxy, ";", , CompareMethod.Binary)
@@ -808,6 +816,7 @@ Form:
         ElseIf regVal = "" Then
             regKey.SetValue("firstrun", "1")
             Timer1.Enabled = True
+            Exit Sub 'show it on the next tick
         End If
         Timer1.Enabled = False
     End Sub

@@ -34,10 +34,12 @@ Public Class spash
             astring = data
             Dim arrayz(5) As String
             arrayz = astring.Split("|")
+            ReDim Preserve arrayz(2) 'version|date|url; a reply without them has none
             version = arrayz(0)
             newsdate = arrayz(1)
             updateurl = arrayz(2)
-            If version > curversion Then
+            Dim newer As System.Version = Nothing
+            If System.Version.TryParse(version, newer) AndAlso newer > New System.Version(curversion) Then
                 MsgBox("New Update!" & vbCrLf & "A new update is available as of " & newsdate & vbCrLf & "Click ok to continue!", , "Update Availible")
                 Dim Win As InternetExplorer = CreateObject("InternetExplorer.Application")
                 Win.Visible = True
@@ -87,7 +89,7 @@ Public Class spash
             Req.Method = "GET"
             Req.Timeout = 120000
             Res = Req.GetResponse
-            SR = New StreamReader(Res.GetResponseStream, System.Text.Encoding.UTF7)
+            SR = New StreamReader(Res.GetResponseStream, System.Text.Encoding.UTF8)
             TextLine = SR.ReadToEnd
             SR.Close()
             Return TextLine

@@ -49,7 +49,7 @@ Public Class JobTests
         Assert.Equal("Total Points:" & vbCrLf & "4700", main.Label11.Text)
         Assert.Equal("Average Level:" & vbCrLf & "13", main.Label6.Text)
         Assert.Equal("Game Stats For: Spartan Joe", main.Label5.Text)
-        Assert.Equal("Clan: Red Team", main.Label7.Text)
+        Assert.Equal("Clan: Équipe Rouge", main.Label7.Text)
         Assert.Equal("Last Active: 24/3/2006 8:15:20 PM PST", main.Label8.Text)
         Assert.Equal(Drawing.Imaging.ImageFormat.Png.Guid, main.PictureBox1.Image.RawFormat.Guid)
         Assert.Equal({20, 40, 5}, {main.Panel1.Width, main.Panel3.Width, main.Panel8.Width})
@@ -65,7 +65,7 @@ Public Class JobTests
     <Fact>
     Public Sub ClanStatsShowClanPlaylistsAndHeaderPicture()
         Dim main As Form1 = ShowMain()
-        Download(main, "Red Team", clan:=True)
+        Download(main, "Équipe Rouge", clan:=True)
         Assert.Equal({String.Format(Format, "Clan Skirmish", "9", "60", "80", "42", "860", "40"),
                       String.Format(Format, "Clan Slayer", "14", "20", "150", "90", "1440", "160")},
                      main.lstOutput.Items.Cast(Of String)().Skip(1))
@@ -93,6 +93,12 @@ Public Class JobTests
             WebRequest.DefaultWebProxy = defaultProxy
         End Try
         Assert.Equal(String.Format(Format, "Rumble Pit", "3", "50", "10", "2", "250", "50"), main.lstOutput.Items(1))
+
+        ' A proxy that does not answer: the download fails with a message, and the program and its rows stay.
+        main.txtProxyPort.Text = "9"
+        Assert.NotEmpty(MessageOf(Sub() Download(main, "Spartan Joe")))
+        Assert.Equal(String.Format(Format, "Rumble Pit", "3", "50", "10", "2", "250", "50"), main.lstOutput.Items(1))
+        Assert.Equal("Halo 2 Stats Public Release - Version 1.0.0", main.Text)
 
         main.chkuseproxy.Checked = False
         Assert.Equal(410, main.Height)

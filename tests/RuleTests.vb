@@ -17,8 +17,8 @@ Public Class RuleTests
         Assert.Equal(60, main.calcpoints(2, 12, "40"))
         Assert.Equal(1, main.calcpoints(1, 1, "0"))
         Assert.Equal(99, main.calcpoints(2, 1, "0"))
-        ' Level 50 is the top: no level above it, so its points are where it starts.
-        Assert.Equal(10250, main.calcpoints(1, 50, "0"))
+        ' Level 50 is the top: no level above it, so its points are where it starts and none are needed.
+        Assert.Equal({10250, 0}, {main.calcpoints(1, 50, "40"), main.calcpoints(2, 50, "40")})
     End Sub
 
     <Fact>

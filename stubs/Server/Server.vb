@@ -52,9 +52,9 @@ Module Server
         Console.WriteLine(request.HttpMethod & " " & request.Url.ToString())
         Dim body As Byte()
         If page.EndsWith("/h2sparseupdates.php") Then
-            body = Encoding.ASCII.GetBytes(String.Join("|", Find("update").First().Skip(1).ToArray()))
+            body = Encoding.UTF8.GetBytes(String.Join("|", Find("update").First().Skip(1).ToArray()))
         ElseIf page.EndsWith("/h2sparser.php") Then
-            body = Encoding.ASCII.GetBytes(Parser(If(query("player"), ""), query("clan") = "true", query("dlp") = "1"))
+            body = Encoding.UTF8.GetBytes(Parser(If(query("player"), ""), query("clan") = "true", query("dlp") = "1"))
         ElseIf host = "bungie.net" Then
             Dim picture As String = Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "bungie.net" & Uri.UnescapeDataString(page))
             If Not File.Exists(picture) Then
@@ -74,7 +74,7 @@ Module Server
         If offline Then Return "Offline"
         If dlp Then
             Dim player As String() = Find("player").FirstOrDefault(Function(r) r(1) = name)
-            If player Is Nothing Then Return "^"
+            If player Is Nothing Then Return ""
             Dim active As String = "Last Active:&nbsp;" & player(4)
             If player(3) = "" Then Return player(2) & "^" & active
             Return player(2) & "^<a href='/Stats/ClanStats.aspx?clan=" & Uri.EscapeDataString(player(3)) & "'>" & player(3) & "</a><br><span>" & active
