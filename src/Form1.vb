@@ -77,7 +77,6 @@ Public Class Form1
     Public hl As Integer
     Dim executing_assembly As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
     Dim my_namespace As String = executing_assembly.GetName().Name.ToString()
-    Dim con2 As String
 #End Region
 #Region " Version Info "
     Public Function Version() As String
@@ -101,7 +100,7 @@ Public Class Form1
 #End Region
 #Region " Get Picture "
     Public Function GetPicture(ByVal url As String)
-        Dim pic(), pic1, pic2 As Byte
+        Dim pic() As Byte
         Dim wc As New System.Net.WebClient
         Dim mstr As New System.IO.MemoryStream
         Try
@@ -214,7 +213,6 @@ Public Class Form1
 #Region " Checkit "
     Public Function imagerid(ByVal i As String, Optional ByVal ii As String = "0")
         If ii = "all" Then
-            Dim format As String = "{0,-20}{1,-10}{2,-10}{3,-17}{4,-7}"
             Panel1.Visible = False
             Panel2.Visible = False
             Panel3.Visible = False
@@ -270,7 +268,6 @@ Public Class Form1
 #End Region
 #Region " Updates "
     Public Function checkforupdate(Optional ByVal check = 0)
-        Dim web1 As String
         Dim testy As String = GetHTMLPage("http://h2stats.example/test/h2sparseupdates.php", chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
         If testy Is Nothing Then Exit Function
         testy = testy.Trim()
@@ -422,7 +419,6 @@ Public Class Form1
 #End Region
 #Region " Load "
     Private Sub Form1_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Dim myImages As String() = executing_assembly.GetManifestResourceNames()
         SetupEnabled()
         GetPicture("file://" & System.AppDomain.CurrentDomain.BaseDirectory & "images/start.gif")
         Me.Height = 410
@@ -438,15 +434,8 @@ Public Class Form1
             Dim matches As Match
             Dim regex As Regex
             Dim matchresult As Group
-            Dim count As Integer
-            Dim urlpatern As String
-            Dim urls As String
-            Dim TheAnswer As String
-            urls = (newstring)
-            urlpatern = patern
-            regex = New Regex(urlpatern, RegexOptions.IgnoreCase)
-            matches = regex.Match(urls)
-            count = 0
+            regex = New Regex(patern, RegexOptions.IgnoreCase)
+            matches = regex.Match(newstring)
             matchresult = matches.Groups(1)
             newstring = matchresult.ToString
             Return newstring
@@ -571,11 +560,9 @@ Public Class Form1
             lstOutput.Items.Add(String.Format(format, "Game Type", "Level", "Level %", "Games Played", "Games Won", "Points", "Points Needed"))
             onlined = onlined.Trim().Replace(vbCrLf, "").Replace(vbCr, "").Replace(vbLf, "").Replace("&amp;", "&")
 
-            Dim clanedoned As String = onlined
-            Dim clan() As String = clanedoned.Split(Chr(94))
-            If clan.Length < 2 Then clan = {clanedoned, ""}
-            Dim clann As String = clan(1)
-            Dim clanner() As String = clann.Split(">")
+            Dim clan() As String = onlined.Split(Chr(94))
+            If clan.Length < 2 Then clan = {onlined, ""}
+            Dim clanner() As String = clan(1).Split(">")
             Dim cname As String
             Dim cactive As String
             Try
@@ -598,10 +585,10 @@ Public Class Form1
             GetPicture("http://bungie.net/" & clan(0))
 
 
-            Dim mine As String = online, lf As Integer = 0, games(5) As String, gg As Integer
-            Dim newl() As String = mine.Split(Chr(13))
-            Dim player As Integer = 0, points1 As Integer = 0, player1 As Integer = 0, levelll As Integer
-            Dim t1 As Integer, t3 As Integer, ww As Integer, wins1 As Integer
+            Dim lf As Integer = 0, games() As String
+            Dim newl() As String = online.Split(vbCr)
+            Dim player As Integer = 0, player1 As Integer = 0, levelll As Integer
+            Dim t1 As Integer, ww As Integer, wins1 As Integer
             For t As Integer = 0 To newl.GetUpperBound(0)
 
                 Dim l As String = newl(t)
@@ -626,9 +613,7 @@ Public Class Form1
                         hl = CInt(games(1))
                     End If
 
-                    Dim levi = games(2)
-                    games(0) = games(0).Replace("1", "")
-                    lstOutput.Items.Add(String.Format(format, CStr(games(0)), CStr(games(1)), CStr(levi), CStr(games(4)), CStr(games(5)), CStr(p1), CStr(p4)))
+                    lstOutput.Items.Add(String.Format(format, games(0), games(1), games(2), games(4), games(5), p1, p4))
                     player1 = player1 + 1
                     player = player + games(1)
 
@@ -649,10 +634,10 @@ Public Class Form1
                     End If
                 End Try
             Next
-            Label2.Text = "Total Games:" + vbCrLf & CStr(t1)
-            Label3.Text = "Total Wins:" + vbCrLf & CStr(wins1)
-            Label4.Text = "Total Loses:" + vbCrLf & CStr(CInt(t1) - CInt(wins1))
-            Label11.Text = "Total Points:" + vbCrLf & CStr(ww)
+            Label2.Text = "Total Games:" + vbCrLf & t1
+            Label3.Text = "Total Wins:" + vbCrLf & wins1
+            Label4.Text = "Total Loses:" + vbCrLf & (t1 - wins1)
+            Label11.Text = "Total Points:" + vbCrLf & ww
             Label5.Text = "Game Stats For: " & txtplayer.Text
             Try
                 levelll = (player / player1)
@@ -663,15 +648,11 @@ Public Class Form1
                 Label8.Text = "Last active: N/A"
             End If
             pProgress.Value = 100
-            Label6.Text = "Average Level:" + vbCrLf & CStr(levelll)
+            Label6.Text = "Average Level:" + vbCrLf & levelll
         End If
-        Dim LoadedAss As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
-        Dim my_namespace As String = LoadedAss.GetName().Name.ToString()
-        Dim imagesfromdll As String() = LoadedAss.GetManifestResourceNames()
-        Dim LoadedRes As IO.Stream = LoadedAss.GetManifestResourceStream(my_namespace & "." & hl & ".PNG")
+        Dim LoadedRes As IO.Stream = executing_assembly.GetManifestResourceStream(my_namespace & "." & hl & ".PNG")
         If Not (LoadedRes Is Nothing) Then
-            Dim myPic As New Bitmap(LoadedRes)
-            PictureBox2.Image = myPic
+            PictureBox2.Image = New Bitmap(LoadedRes)
             LoadedRes.Close()
         End If
 
@@ -680,9 +661,7 @@ Public Class Form1
 #End Region
 #Region " Exit "
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
-        Dim response As Object
-        response = MsgBox("Do you want to quit?", MsgBoxStyle.YesNo, "Quit?")
-        If response = MsgBoxResult.Yes Then
+        If MsgBox("Do you want to quit?", MsgBoxStyle.YesNo, "Quit?") = MsgBoxResult.Yes Then
             End
         Else
             Exit Sub

@@ -7,7 +7,6 @@ Imports System.Net
 Imports System.IO
 
 Public Class spash
-    Private m As Halo2Stats.spash
     Dim curversion As Object = Display()
     Dim useproxy2 As Object
     Dim done As Integer = 0
@@ -22,7 +21,7 @@ Public Class spash
         Return fvi.FileVersion
     End Function
     Function checkforupdate(Optional ByVal check As Object = 0)
-        If done = "0" Then
+        If done = 0 Then
             Dim data, version As String
             data = GetHTMLPage("http://updates.example/test/h2sparseupdates.php")
             data = data.Trim()
@@ -30,10 +29,8 @@ Public Class spash
             data = data.Replace(vbCr, "")
             data = data.Replace(vbLf, "")
             data = data.Replace("&amp;", "&")
-            Dim astring, newsdate, updateurl As String
-            astring = data
-            Dim arrayz(5) As String
-            arrayz = astring.Split("|")
+            Dim newsdate, updateurl As String
+            Dim arrayz() As String = data.Split("|")
             ReDim Preserve arrayz(2) 'version|date|url; a reply without them has none
             version = arrayz(0)
             newsdate = arrayz(1)
@@ -49,7 +46,7 @@ Public Class spash
                 If check = 1 Then
                     MsgBox("No updates curently available!", MsgBoxStyle.Information, "Update Check")
                 End If
-                done = "1"
+                done = 1
                 Timer1.Enabled = False 'stop the timer
                 Dim f As New Form1
                 f.Show()
@@ -74,7 +71,6 @@ Public Class spash
             Dim Req As WebRequest = WebRequest.Create(URL)
             Dim Res As WebResponse
             Dim SR As StreamReader
-            Dim SourceCode As String = ""
             Dim TextLine As String = ""
             If useproxy2 = 6 Then
 
