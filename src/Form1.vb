@@ -15,10 +15,10 @@ Public Class Form1
         InitializeComponent()
     End Sub
 
-    Private WithEvents F2 As changelog
+    Private WithEvents logwindow As changelog
     Dim l1, l2, l3, l4, l5, l6, l7, l8, l9, l10, l11, l12, l13, l14, l15, l16, l17, l18, l19, l20, l21, l22, l23, l24, l25, l26, l27, l28, l29, l30, l31, l32, l33, l34, l35, l36, l37, l38, l39, l40, l41, l42, l43, l44, l45, l46, l47, l48, l49, l50
     Dim curversion = Display()
-    Sub main()
+    Sub setpointstable()
 #Region " Points that are needed for the next level up "
         l1 = 1
         l2 = 100
@@ -73,10 +73,10 @@ Public Class Form1
 #End Region
     End Sub
 #Region " Variables and Key dlls "
-    Dim bj() As Object, iii As Integer = 0
-    Public hl As Integer
-    Dim executing_assembly As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
-    Dim my_namespace As String = executing_assembly.GetName().Name.ToString()
+    Dim versionparts() As Object, proxyoffcount As Integer = 0
+    Public highestlevel As Integer
+    Dim entry_assembly As Reflection.Assembly = Reflection.Assembly.GetEntryAssembly()
+    Dim my_namespace As String = entry_assembly.GetName().Name.ToString()
 #End Region
 #Region " Version Info "
     Public Function Version() As String
@@ -210,7 +210,7 @@ Public Class Form1
         End If
     End Function
 #End Region
-#Region " Checkit "
+#Region " pbox-rid "
     Public Function imagerid(ByVal i As String, Optional ByVal ii As String = "0")
         If ii = "all" Then
             Panel1.Visible = False
@@ -268,23 +268,23 @@ Public Class Form1
 #End Region
 #Region " Updates "
     Public Function checkforupdate(Optional ByVal check = 0)
-        Dim testy As String = GetHTMLPage("http://h2stats.example/test/h2sparseupdates.php", chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
-        If testy Is Nothing Then Exit Function
-        testy = testy.Trim()
-        testy = testy.Replace(vbCrLf, "")
-        testy = testy.Replace(vbCr, "")
-        testy = testy.Replace(vbLf, "")
-        testy = testy.Replace("&amp;", "&")
-        Dim Test1() As String = testy.Split("|")
-        ReDim Preserve Test1(2) 'version|date|url; a reply without them has none
-        Dim Test2 As String = Test1(0), Test3 As String = Test1(1), Test4 As String = Test1(2)
+        Dim reply As String = GetHTMLPage("http://h2stats.example/test/h2sparseupdates.php", chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
+        If reply Is Nothing Then Exit Function
+        reply = reply.Trim()
+        reply = reply.Replace(vbCrLf, "")
+        reply = reply.Replace(vbCr, "")
+        reply = reply.Replace(vbLf, "")
+        reply = reply.Replace("&amp;", "&")
+        Dim parts() As String = reply.Split("|")
+        ReDim Preserve parts(2) 'version|date|url; a reply without them has none
+        Dim newversion As String = parts(0), newsdate As String = parts(1), updateurl As String = parts(2)
         Dim newer As System.Version = Nothing
-        If System.Version.TryParse(Test2, newer) AndAlso newer > New System.Version(curversion) Then
-            MsgBox("New Update!" & vbCrLf & "A new update is available as of " & Test3 & vbCrLf & "Click ok to continue!", , "Update Availible")
+        If System.Version.TryParse(newversion, newer) AndAlso newer > New System.Version(curversion) Then
+            MsgBox("New Update!" & vbCrLf & "A new update is available as of " & newsdate & vbCrLf & "Click ok to continue!", , "Update Availible")
             Dim IE As SHDocVw.InternetExplorer
             IE = CreateObject("InternetExplorer.Application", "")          'create the application object
             IE.Visible = True                                              'set the application object visibility
-            IE.Navigate2(Test4)                                            'pass the URL to Internet Explorer
+            IE.Navigate2(updateurl)                                        'pass the URL to Internet Explorer
             End
         Else
             If check = 1 AndAlso newer IsNot Nothing Then
@@ -295,7 +295,7 @@ Public Class Form1
 #End Region
 #Region " Level Crap "
     Public Function pointsl(ByVal level As Integer)
-        main()
+        setpointstable()
         Select Case level
             Case 1
                 pointsl = l1
@@ -400,7 +400,7 @@ Public Class Form1
         End Select
     End Function
 #End Region
-#Region " !st!2!% "
+#Region " Points "
     Public Function calcpoints(ByVal type As Integer, ByVal level As Integer, ByVal percent As String)
         If type = 1 Then
             Dim ss As Integer = pointsl(level)
@@ -423,8 +423,8 @@ Public Class Form1
         GetPicture("file://" & System.AppDomain.CurrentDomain.BaseDirectory & "images/start.gif")
         Me.Height = 410
         Me.Width = 680
-        bj = curversion.split(".")
-        curversion = bj(0) & "." & bj(1) & "." & bj(2)
+        versionparts = curversion.split(".")
+        curversion = versionparts(0) & "." & versionparts(1) & "." & versionparts(2)
         Me.Text = "Halo 2 Stats Public Release - Version " & curversion
         txtplayer.Focus()
     End Sub
@@ -444,7 +444,7 @@ Public Class Form1
     End Function
 #Region " The main action "
     Private Sub Button1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Button1.Click
-        hl = 0
+        highestlevel = 0
         Label10.Visible = False
         pProgress.Value = 25
         imagerid(0, "all")
@@ -458,8 +458,8 @@ Public Class Form1
         End If
         If online Is Nothing Then Exit Sub
 
-        Dim onlined As String = GetHTMLPage("http://h2stats.example/test/h2sparser.php?dlp=1&player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
-        If onlined Is Nothing Then Exit Sub
+        Dim emblemandclan As String = GetHTMLPage("http://h2stats.example/test/h2sparser.php?dlp=1&player=" & txtplayer.Text, chkuseproxy.Checked, txtProxyAddress.Text, IIf(IsNumeric(txtProxyPort.Text), txtProxyPort.Text, 0), txtUserName.Text, txtPassword.Text, txtDomain.Text)
+        If emblemandclan Is Nothing Then Exit Sub
         pProgress.BringToFront()
         pProgress.Value = 75
 
@@ -558,20 +558,20 @@ Public Class Form1
             pProgress.Value = 80
             lstOutput.Items.Clear()
             lstOutput.Items.Add(String.Format(format, "Game Type", "Level", "Level %", "Games Played", "Games Won", "Points", "Points Needed"))
-            onlined = onlined.Trim().Replace(vbCrLf, "").Replace(vbCr, "").Replace(vbLf, "").Replace("&amp;", "&")
+            emblemandclan = emblemandclan.Trim().Replace(vbCrLf, "").Replace(vbCr, "").Replace(vbLf, "").Replace("&amp;", "&")
 
-            Dim clan() As String = onlined.Split(Chr(94))
-            If clan.Length < 2 Then clan = {onlined, ""}
-            Dim clanner() As String = clan(1).Split(">")
+            Dim clan() As String = emblemandclan.Split(Chr(94))
+            If clan.Length < 2 Then clan = {emblemandclan, ""}
+            Dim clanparts() As String = clan(1).Split(">")
             Dim cname As String
             Dim cactive As String
             Try
-                cname = clanner(1)
+                cname = clanparts(1)
                 cname = cname.Replace("</a", "")
-                cactive = clanner(4).Replace("&nbsp;", " ")
-                Dim PSsplit As String() = cactive.Split(" ")
-                Dim Codemasters As String() = PSsplit(2).Split("/")
-                cactive = "Last Active: " & Codemasters(1) & "/" & Codemasters(0) & "/" & Codemasters(2) & " " & PSsplit(3) & " " & PSsplit(4) & " " & PSsplit(5)
+                cactive = clanparts(4).Replace("&nbsp;", " ")
+                Dim activeparts As String() = cactive.Split(" ")
+                Dim dateparts As String() = activeparts(2).Split("/")
+                cactive = "Last Active: " & dateparts(1) & "/" & dateparts(0) & "/" & dateparts(2) & " " & activeparts(3) & " " & activeparts(4) & " " & activeparts(5)
                 Label7.Text = "Clan: " & cname
                 Label8.Text = cactive
             Catch
@@ -585,37 +585,37 @@ Public Class Form1
             GetPicture("http://bungie.net/" & clan(0))
 
 
-            Dim lf As Integer = 0, games() As String
-            Dim newl() As String = online.Split(vbCr)
-            Dim player As Integer = 0, player1 As Integer = 0, levelll As Integer
-            Dim t1 As Integer, ww As Integer, wins1 As Integer
-            For t As Integer = 0 To newl.GetUpperBound(0)
+            Dim row As Integer = 0, games() As String
+            Dim lines() As String = online.Split(vbCr)
+            Dim levelsum As Integer = 0, playlists As Integer = 0, averagelevel As Integer
+            Dim totalgames As Integer, totalpoints As Integer, totalwins As Integer
+            For t As Integer = 0 To lines.GetUpperBound(0)
 
-                Dim l As String = newl(t)
+                Dim line As String = lines(t)
 
-                games = l.Split(":")
+                games = line.Split(":")
                 games(0) = games(0).Replace(vbCrLf, "")
                 games(0) = games(0).Replace(vbCr, "")
                 games(0) = games(0).Replace(vbLf, "")
                 games(0) = games(0).Replace("1", "")
                 Try
-                    lf = lf + 1
-                    t1 = t1 + games(4)
-                    wins1 = wins1 + games(5)
-                    imagemake(lf, games(2), games(3))
-                    Dim p1 As Object = calcpoints(1, CInt(games(1)), CStr(games(2) * 2))
-                    Dim p4 As Object = calcpoints(2, CInt(games(1)), CStr(games(2) * 2))
-                    ww = ww + p1
+                    row = row + 1
+                    totalgames = totalgames + games(4)
+                    totalwins = totalwins + games(5)
+                    imagemake(row, games(2), games(3))
+                    Dim points As Object = calcpoints(1, CInt(games(1)), CStr(games(2) * 2))
+                    Dim pointsneeded As Object = calcpoints(2, CInt(games(1)), CStr(games(2) * 2))
+                    totalpoints = totalpoints + points
 
                     games(2) = CStr(games(2) * 2)
                     games(3) = CStr(games(3) * 2)
-                    If games(1) > hl Then
-                        hl = CInt(games(1))
+                    If games(1) > highestlevel Then
+                        highestlevel = CInt(games(1))
                     End If
 
-                    lstOutput.Items.Add(String.Format(format, games(0), games(1), games(2), games(4), games(5), p1, p4))
-                    player1 = player1 + 1
-                    player = player + games(1)
+                    lstOutput.Items.Add(String.Format(format, games(0), games(1), games(2), games(4), games(5), points, pointsneeded))
+                    playlists = playlists + 1
+                    levelsum = levelsum + games(1)
 
                 Catch ex As Exception
                     If online = "" Then
@@ -625,7 +625,7 @@ Public Class Form1
                         Label5.Text = "Game stats for:"
                         Label7.Text = "Clan:"
                         Label8.Text = "Last active:"
-                        imagerid(lf, 0)
+                        imagerid(row, 0)
 
                     ElseIf games(0) = "" Then
                     Else
@@ -634,13 +634,13 @@ Public Class Form1
                     End If
                 End Try
             Next
-            Label2.Text = "Total Games:" + vbCrLf & t1
-            Label3.Text = "Total Wins:" + vbCrLf & wins1
-            Label4.Text = "Total Loses:" + vbCrLf & (t1 - wins1)
-            Label11.Text = "Total Points:" + vbCrLf & ww
+            Label2.Text = "Total Games:" + vbCrLf & totalgames
+            Label3.Text = "Total Wins:" + vbCrLf & totalwins
+            Label4.Text = "Total Loses:" + vbCrLf & (totalgames - totalwins)
+            Label11.Text = "Total Points:" + vbCrLf & totalpoints
             Label5.Text = "Game Stats For: " & txtplayer.Text
             Try
-                levelll = (player / player1)
+                averagelevel = (levelsum / playlists)
             Catch
             End Try
             If RadioButton2.Checked = True Then
@@ -648,9 +648,9 @@ Public Class Form1
                 Label8.Text = "Last active: N/A"
             End If
             pProgress.Value = 100
-            Label6.Text = "Average Level:" + vbCrLf & levelll
+            Label6.Text = "Average Level:" + vbCrLf & averagelevel
         End If
-        Dim LoadedRes As IO.Stream = executing_assembly.GetManifestResourceStream(my_namespace & "." & hl & ".PNG")
+        Dim LoadedRes As IO.Stream = entry_assembly.GetManifestResourceStream(my_namespace & "." & highestlevel & ".PNG")
         If Not (LoadedRes Is Nothing) Then
             PictureBox2.Image = New Bitmap(LoadedRes)
             LoadedRes.Close()
@@ -684,10 +684,10 @@ Public Class Form1
     Private Sub chkuseproxy_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkuseproxy.CheckedChanged
         If chkuseproxy.Checked = False Then
             Me.Height = 410
-            iii = iii + 1
+            proxyoffcount = proxyoffcount + 1
         Else
             Me.Height = 528
-            iii = 0
+            proxyoffcount = 0
         End If
         SetupEnabled()
 
@@ -740,25 +740,25 @@ Form:
 #End Region
 #Region " Change Log "
     Private Sub MenuItem11_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem11.Click
-        If Not IsNothing(F2) Then
+        If Not IsNothing(logwindow) Then
             Try
-                F2.Show()
+                logwindow.Show()
             Catch
             End Try
-            If Not F2.IsDisposed Then
+            If Not logwindow.IsDisposed Then
                 Try
-                    F2.Show()
+                    logwindow.Show()
                 Catch
                 End Try
-                F2.WindowState = FormWindowState.Normal
-                F2.BringToFront()
+                logwindow.WindowState = FormWindowState.Normal
+                logwindow.BringToFront()
             Else
-                F2 = New changelog
-                F2.Show()
+                logwindow = New changelog
+                logwindow.Show()
             End If
         Else
-            F2 = New changelog
-            F2.Show()
+            logwindow = New changelog
+            logwindow.Show()
 
         End If
     End Sub
@@ -787,9 +787,9 @@ Form:
         End Try
         If regVal = "1" Then
             'Display the form for the first time
-            Dim v1 As New changelog()
-            v1.Show()
-            v1.Focus()
+            Dim firstrunlog As New changelog()
+            firstrunlog.Show()
+            firstrunlog.Focus()
             'Set the value of the subkey to false
             regKey.SetValue("firstrun", "0")
         ElseIf regVal = "" Then
@@ -802,7 +802,7 @@ Form:
 
 #End Region
 #Region " Close "
-    Private Sub Form1_Closing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed
+    Private Sub Form1_Closed(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Closed
         End
     End Sub
 #End Region

@@ -30,11 +30,11 @@ Public Class spash
             data = data.Replace(vbLf, "")
             data = data.Replace("&amp;", "&")
             Dim newsdate, updateurl As String
-            Dim arrayz() As String = data.Split("|")
-            ReDim Preserve arrayz(2) 'version|date|url; a reply without them has none
-            version = arrayz(0)
-            newsdate = arrayz(1)
-            updateurl = arrayz(2)
+            Dim parts() As String = data.Split("|")
+            ReDim Preserve parts(2) 'version|date|url; a reply without them has none
+            version = parts(0)
+            newsdate = parts(1)
+            updateurl = parts(2)
             Dim newer As System.Version = Nothing
             If System.Version.TryParse(version, newer) AndAlso newer > New System.Version(curversion) Then
                 MsgBox("New Update!" & vbCrLf & "A new update is available as of " & newsdate & vbCrLf & "Click ok to continue!", , "Update Availible")

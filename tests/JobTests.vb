@@ -59,7 +59,7 @@ Public Class JobTests
                                           main.Controls.GetChildIndex(main.Panel3) < main.Controls.GetChildIndex(main.Panel4),
                                           main.Controls.GetChildIndex(main.Panel8) < main.Controls.GetChildIndex(main.Panel7)})
         Assert.False(main.Panel5.Visible)
-        Assert.Equal(20, main.hl)
+        Assert.Equal(20, main.highestlevel)
     End Sub
 
     <Fact>
