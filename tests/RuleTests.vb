@@ -1,4 +1,4 @@
-' The rules and branches that the download jobs rest on.
+' The rules and branches that downloads rest on.
 Public Class RuleTests
     Implements IDisposable
 

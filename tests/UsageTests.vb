@@ -1,6 +1,6 @@
-' One test a job of ../shared/JOBS.md that does not end the process, against the stand-in server
+' What a user does with the program, one test each, except what ends the process; against the stand-in server
 ' (http_proxy points at it, as the README's start command does).
-Public Class JobTests
+Public Class UsageTests
     Implements IDisposable
 
     Public Sub Dispose() Implements IDisposable.Dispose
